@@ -1,0 +1,13 @@
+Namespace Model.Entity
+    ''' <summary>
+    ''' Proxy credentials. Both values are Nothing until set.
+    ''' </summary>
+    Public Class RssProxyModel
+        Implements IRssProxy
+
+        Public Property ProxtPassword As String Implements IRssProxy.ProxtPassword
+
+        Public Property ProxyId As String Implements IRssProxy.ProxyId
+
+    End Class
+End Namespace
