@@ -17,6 +17,24 @@ Public Class StartUp
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
+        Dim vm = CType(DataContext, StartUpViewModel)
+        vm.WindowInstance = Me
+        AddHandler vm.CloseWindowEvent, Sub(sender, e) Close()
+        AddHandler CType(vm.BusinessLogic, BusinessLogic.StartUpLogic).TaskTrayIconPopup, AddressOf ShowPopup
 
+    End Sub
+
+    ''' <summary>
+    ''' 読込時: StartUpLogic.Initialized
+    ''' </summary>
+    Private Sub StartUp_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
+        CType(DataContext, StartUpViewModel).Initialized.Execute(Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' 新着通知: one line per feed in a balloon on the tray icon.
+    ''' </summary>
+    Private Sub ShowPopup(sender As Object, e As Model.EventArg.TaskTrayIconPopupEventArgs)
+        NotifyiconMain.ShowBalloonTip(e.Title, String.Join(Environment.NewLine, e.ItemInfos), CType(CInt(e.Icon), BalloonIcon))
     End Sub
 End Class

@@ -132,7 +132,9 @@ Public Class StartUpLogic
         ' The flag stays set while the sidebar is open and is cleared only by
         ' RemoveViewModelSideBar when the sidebar closes.
         _vm.IsMainWindowOpen = True
-        Dim avm As AbstractViewModel = RaiseShowWindowEvent(GetType(SideBarWindow), _vm.WindowInstance, True)
+        _vm.CommandExecuteCheck()
+        ' Shown modeless, so that the close handler below is attached while the sidebar is open.
+        Dim avm As AbstractViewModel = RaiseShowWindowEvent(GetType(SideBarWindow), _vm.WindowInstance, False)
         _vm.SideBarViewModel = avm
         AddHandler CType(_vm.SideBarViewModel, AbstractViewModel).CloseWindowEvent, AddressOf RemoveViewModelSideBar
 

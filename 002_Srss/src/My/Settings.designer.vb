@@ -56,6 +56,15 @@ Namespace My
                 Return CType(Me("DEBUG_LOG"),Boolean)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("200")>  _
+        Public ReadOnly Property MAX_ITEM_COUNT() As Integer
+            Get
+                Return CType(Me("MAX_ITEM_COUNT"),Integer)
+            End Get
+        End Property
     End Class
 End Namespace
 

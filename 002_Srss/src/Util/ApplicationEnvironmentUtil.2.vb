@@ -1,7 +1,7 @@
 Imports System.IO
 
 Namespace Util
-Public Class ApplicationEnvironmentUtil
+Partial Public Class ApplicationEnvironmentUtil
 
   Private Const APP_DATA_FOLDER_NAME As String = "ClnrNex"
   ''' <summary>
@@ -25,10 +25,6 @@ Public Class ApplicationEnvironmentUtil
       Return False
     End If
 
-  End Function
-
-  Public Shared Function GetAppDataFolder() As String
-    Return PARENT_PATH
   End Function
 
   ''' <summary>

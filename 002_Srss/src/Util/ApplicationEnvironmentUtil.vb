@@ -1,5 +1,5 @@
 Namespace Util
-Public Class ApplicationEnvironmentUtil
+Partial Public Class ApplicationEnvironmentUtil
     Private Shared _appFolder As String
     Public Shared Function GetAppDataFolder() As String
         ' The path is built on the first call and cached, so later calls return the same string.

@@ -277,13 +277,11 @@ Public Class DbUtil
         Dim Current As DateTime
         Using db = New DbConnectionUtil
             ' Saving an existing service deletes its keyword items, then its keywords, then the
-            ' service row, and inserts everything again. Children are removed before their parent.
+            ' service row, and inserts everything again. Children are removed before their parent,
+            ' all by the service's id, so keywords that were dropped from the model go too.
             If Not Guid.Empty.Equals(model.RSS_ID) Then
-                For Each keyword As RssServiceKeywordModel In model.Keywords
-                    Dim keywordItem As Model.Entity.IRssServiceKeywordItem = keyword.KeywordItem
-                    db.DeleteRSS_Keyword_Item(keywordItem.RSS_ID)
-                    db.DeleteRSS_Keyword(keyword.RSS_ID)
-                Next
+                db.DeleteRSS_Keyword_Item(model.RSS_ID)
+                db.DeleteRSS_Keyword(model.RSS_ID)
                 db.DeleteRss_Service(model.RSS_ID)
             End If
 
@@ -367,7 +365,7 @@ Public Class DbUtil
                     db.DeleteRSS_Keyword(keyword.RSS_ID)
                 Next
                 db.DeleteRSS_Item_Store(model.RSS_ID)
-                db.DeleteRss_Service()
+                db.DeleteRss_Service(model.RSS_ID)
             End If
             db.Commit()
         End Using

@@ -6,7 +6,7 @@ Imports System.Windows.Media.Animation
 Namespace Util
 Public Class ImageUtil
 
-  Public Shared Function LoadImageWithEncode(path As String, encode As Text.Encoding) As Drawing.Bitmap
+  Public Shared Function LoadImageWithEncode(path As String, encode As System.Text.Encoding) As Drawing.Bitmap
     Dim bitmap As Drawing.Bitmap = Nothing
     ' FileMode.Open throws FileNotFoundException when path does not exist.
     Using fileStream As FileStream = New FileStream(path, FileMode.Open)

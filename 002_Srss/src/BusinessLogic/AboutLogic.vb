@@ -1,0 +1,61 @@
+Imports PelveNex.Util
+Imports PelveNex.ViewModel
+Imports Srss.Model.License
+Imports Srss.ViewModel
+
+Namespace BusinessLogic
+''' <summary>
+''' Logic for the About window: the program's name, version, copyright and licence, and the
+''' components the program ships with their licences.
+''' </summary>
+Public Class AboutLogic
+    Inherits PelveNex.BusinessLogic.AbstractBusinessLogic
+
+    Private _vm As AboutViewModel
+
+    Public Overrides ReadOnly Property ViewModel As AbstractViewModel
+        Get
+            Return _vm
+        End Get
+    End Property
+
+    Sub New(vm As AboutViewModel)
+        Me._vm = vm
+    End Sub
+
+#Region "メニューに対応する処理"
+
+    Public Sub Loaded(param As Object)
+        With My.Application.Info
+            _vm.ProductName = .ProductName
+            _vm.ProductVersion = .Version.ToString()
+            _vm.ProductCopyRight = .Copyright
+        End With
+        _vm.ProductLicense = XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.ThisAppLicense)
+        ' The libraries the build ships beside Srss.exe. Their licence texts are not in the
+        ' repository, so the entries carry none.
+        _vm.Components = New SoftwareLicenseCollection From {
+            New SoftwareLicenseModel("System.Data.SQLite", "Public Domain", "Public Domain", Nothing),
+            New SoftwareLicenseModel("SQLitePCLRaw.lib.e_sqlite3", "Apache-2.0", "Copyright 2014-2024 SourceGear, LLC", Nothing)
+        }
+    End Sub
+
+    ''' <summary>
+    ''' param is the licence text of the chosen entry.
+    ''' </summary>
+    Public Sub VersionViewLicense(param As Object)
+        RaiseShowWindowEvent(GetType(TextViewer), param, True)
+    End Sub
+
+    Public Sub GoJalvazaWeb(param As Object)
+        Process.Start(My.Resources.AppResource.GeneralOnlineHelp)
+    End Sub
+
+    Public Sub Close(param As Object)
+        RaiseCloseWindowEvent()
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

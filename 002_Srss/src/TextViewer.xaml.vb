@@ -1,0 +1,5 @@
+''' <summary>
+''' テキスト表示ウインドウ
+''' </summary>
+Public Class TextViewer
+End Class
