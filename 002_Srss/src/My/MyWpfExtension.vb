@@ -12,7 +12,8 @@ Namespace My
         ''' </summary>
         Private s_Computer As New ThreadSafeObjectProvider(Of Global.Microsoft.VisualBasic.Devices.Computer)
         Private s_User As New ThreadSafeObjectProvider(Of Global.Microsoft.VisualBasic.ApplicationServices.User)
-        Private s_Windows As New ThreadSafeObjectProvider(Of MyWindows)
+        ' Created on first use, so that My.User and My.Computer do not load the window types.
+        Private s_Windows As ThreadSafeObjectProvider(Of MyWindows)
         Private s_Log As New ThreadSafeObjectProvider(Of Global.Microsoft.VisualBasic.Logging.Log)
 
         ''' <summary>
@@ -65,6 +66,7 @@ Namespace My
                 ' The MyWindows object comes from a per-thread provider, so each thread has its
                 ' own set of cached windows. A window created on one thread is not returned on
                 ' another.
+                If s_Windows Is Nothing Then s_Windows = New ThreadSafeObjectProvider(Of MyWindows)
                 Return s_Windows.GetInstance()
             End Get
         End Property
