@@ -20,7 +20,7 @@ Namespace ViewModel
 
         Public Event ObtainingListView As EventHandler(Of EventArg.ObtainingListViewEventArgs)
 
-        Dim _logic As SideBarWindowLogic
+        Dim _logic As Srss.BusinessLogic.SideBarWindowLogic
 
         Public Const MOVING_DISTANCE As Integer = 5
         Public Const MOVING_INTERVAL As Integer = 20
@@ -29,7 +29,7 @@ Namespace ViewModel
             Get
                 ' The logic is created on first read and then reused. It receives this instance,
                 ' so it is only built once the view model exists.
-                If _logic Is Nothing Then _logic = New SideBarWindowLogic(Me)
+                If _logic Is Nothing Then _logic = New Srss.BusinessLogic.SideBarWindowLogic(Me)
                 Return _logic
             End Get
         End Property
