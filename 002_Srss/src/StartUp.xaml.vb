@@ -32,9 +32,10 @@ Public Class StartUp
     End Sub
 
     ''' <summary>
-    ''' 新着通知: one line per feed in a balloon on the tray icon.
+    ''' 新着通知: one line per feed in a balloon on the tray icon (none when no listed feed has items).
     ''' </summary>
     Private Sub ShowPopup(sender As Object, e As Model.EventArg.TaskTrayIconPopupEventArgs)
+        If e.ItemInfos.Count = 0 Then Return
         NotifyiconMain.ShowBalloonTip(e.Title, String.Join(Environment.NewLine, e.ItemInfos), CType(CInt(e.Icon), BalloonIcon))
     End Sub
 End Class

@@ -40,7 +40,7 @@ Public Class RssEditLogic
             _vm.BackupUrl = .RSS_URL
             _vm.RssDescription = .COMMENT
             _vm.Hour = CInt(.UPDATE_INTERVAL \ 3600)
-            _vm.Minute = CInt(.UPDATE_INTERVAL Mod 3600 \ 60)
+            _vm.Minute = CInt((.UPDATE_INTERVAL Mod 3600) \ 60)
             If .Keywords IsNot Nothing Then
                 If .Keywords.Count > 0 Then _vm.Keyword1 = .Keywords(0).KeywordItem.KEYWORD_TEXT
                 If .Keywords.Count > 1 Then _vm.Keyword2 = .Keywords(1).KeywordItem.KEYWORD_TEXT
