@@ -44,9 +44,10 @@ Public Class PollerTests
             Assert.True(PumpUntilRequested(5), "the feed is fetched every second")
             sRss.AddRssService()
 
-            ' Re-timed to an hour: no fetch in the next seconds.
+            ' Re-timed to an hour: once a fetch under way has ended, no fetch in the next seconds.
             service.UPDATE_INTERVAL = 3600
             sRss.UpdateRssService(service.RSS_ID)
+            PumpUntilRequested(1)
             Assert.False(PumpUntilRequested(3))
 
             sRss.RemoveRssService(service.RSS_ID)

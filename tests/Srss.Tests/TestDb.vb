@@ -26,7 +26,7 @@ Public Class TestDb
         Dim domain = AppDomain.CreateDomain("test", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory})
         Try
             domain.SetData("data", data)
-            domain.DoCallBack(body)
+            domain.DoCallBack(AddressOf New DomainCall With {.Body = body}.Run)
         Finally
             AppDomain.Unload(domain)
         End Try
@@ -37,4 +37,19 @@ Public Class TestDb
             Return AppDomain.CurrentDomain.GetData("data")
         End Get
     End Property
+
+    ''' <summary>
+    ''' xunit's assertion exceptions cannot cross domains; their text does.
+    ''' </summary>
+    <Serializable>
+    Private Class DomainCall
+        Public Body As CrossAppDomainDelegate
+        Public Sub Run()
+            Try
+                Body()
+            Catch ex As Exception
+                Throw New Exception(ex.ToString())
+            End Try
+        End Sub
+    End Class
 End Class
