@@ -47,6 +47,41 @@ Partial Public Class RssDbDataSet
         End Function
     End Class
 
+    ''' <summary>
+    ''' Columns that the feed, keyword, keyword item and item rows share.
+    ''' </summary>
+    Public MustInherit Class RssDbRow
+        Inherits Global.System.Data.DataRow
+        Protected Sub New(builder As Global.System.Data.DataRowBuilder)
+            MyBase.New(builder)
+        End Sub
+        Public ReadOnly Property RSS_ID As Guid
+            Get
+                Return Me.Field(Of Guid)("RSS_ID")
+            End Get
+        End Property
+        Public ReadOnly Property INSERT_DATE As Date
+            Get
+                Return Me.Field(Of Date)("INSERT_DATE")
+            End Get
+        End Property
+        Public ReadOnly Property INSERT_UID As String
+            Get
+                Return Me.Field(Of String)("INSERT_UID")
+            End Get
+        End Property
+        Public ReadOnly Property UPDATE_DATE As Date
+            Get
+                Return Me.Field(Of Date)("UPDATE_DATE")
+            End Get
+        End Property
+        Public ReadOnly Property UPDATE_UID As String
+            Get
+                Return Me.Field(Of String)("UPDATE_UID")
+            End Get
+        End Property
+    End Class
+
     Public Class SYSTEM_DATADataTable
         Inherits RssDbDataTable(Of SYSTEM_DATARow)
         Public Sub New()
@@ -136,15 +171,10 @@ Partial Public Class RssDbDataSet
     End Class
 
     Public Class RSS_SERVICERow
-        Inherits Global.System.Data.DataRow
+        Inherits RssDbRow
         Friend Sub New(builder As Global.System.Data.DataRowBuilder)
             MyBase.New(builder)
         End Sub
-        Public ReadOnly Property RSS_ID As Guid
-            Get
-                Return Me.Field(Of Guid)("RSS_ID")
-            End Get
-        End Property
         Public ReadOnly Property RSS_NAME As String
             Get
                 Return Me.Field(Of String)("RSS_NAME")
@@ -190,26 +220,6 @@ Partial Public Class RssDbDataSet
                 Return Me.Field(Of Byte())("IMAGE_DATA")
             End Get
         End Property
-        Public ReadOnly Property INSERT_DATE As Date
-            Get
-                Return Me.Field(Of Date)("INSERT_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property INSERT_UID As String
-            Get
-                Return Me.Field(Of String)("INSERT_UID")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_DATE As Date
-            Get
-                Return Me.Field(Of Date)("UPDATE_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_UID As String
-            Get
-                Return Me.Field(Of String)("UPDATE_UID")
-            End Get
-        End Property
     End Class
 
     Public Class RSS_SERVICE_KEYWORDDataTable
@@ -223,15 +233,10 @@ Partial Public Class RssDbDataSet
     End Class
 
     Public Class RSS_SERVICE_KEYWORDRow
-        Inherits Global.System.Data.DataRow
+        Inherits RssDbRow
         Friend Sub New(builder As Global.System.Data.DataRowBuilder)
             MyBase.New(builder)
         End Sub
-        Public ReadOnly Property RSS_ID As Guid
-            Get
-                Return Me.Field(Of Guid)("RSS_ID")
-            End Get
-        End Property
         Public ReadOnly Property KEYWORD_ID As Guid
             Get
                 Return Me.Field(Of Guid)("KEYWORD_ID")
@@ -252,26 +257,6 @@ Partial Public Class RssDbDataSet
                 Return Me.Field(Of Long)("KEYWORD_PRIORITY")
             End Get
         End Property
-        Public ReadOnly Property INSERT_DATE As Date
-            Get
-                Return Me.Field(Of Date)("INSERT_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property INSERT_UID As String
-            Get
-                Return Me.Field(Of String)("INSERT_UID")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_DATE As Date
-            Get
-                Return Me.Field(Of Date)("UPDATE_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_UID As String
-            Get
-                Return Me.Field(Of String)("UPDATE_UID")
-            End Get
-        End Property
     End Class
 
     Public Class RSS_SERVICE_KEYWORD_ITEMDataTable
@@ -284,15 +269,10 @@ Partial Public Class RssDbDataSet
     End Class
 
     Public Class RSS_SERVICE_KEYWORD_ITEMRow
-        Inherits Global.System.Data.DataRow
+        Inherits RssDbRow
         Friend Sub New(builder As Global.System.Data.DataRowBuilder)
             MyBase.New(builder)
         End Sub
-        Public ReadOnly Property RSS_ID As Guid
-            Get
-                Return Me.Field(Of Guid)("RSS_ID")
-            End Get
-        End Property
         Public ReadOnly Property KEYWORD_ID As Guid
             Get
                 Return Me.Field(Of Guid)("KEYWORD_ID")
@@ -306,26 +286,6 @@ Partial Public Class RssDbDataSet
         Public ReadOnly Property KEYWORD_TEXT As String
             Get
                 Return Me.Field(Of String)("KEYWORD_TEXT")
-            End Get
-        End Property
-        Public ReadOnly Property INSERT_DATE As Date
-            Get
-                Return Me.Field(Of Date)("INSERT_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property INSERT_UID As String
-            Get
-                Return Me.Field(Of String)("INSERT_UID")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_DATE As Date
-            Get
-                Return Me.Field(Of Date)("UPDATE_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_UID As String
-            Get
-                Return Me.Field(Of String)("UPDATE_UID")
             End Get
         End Property
     End Class
@@ -342,15 +302,10 @@ Partial Public Class RssDbDataSet
     End Class
 
     Public Class RSS_ITEM_STORERow
-        Inherits Global.System.Data.DataRow
+        Inherits RssDbRow
         Friend Sub New(builder As Global.System.Data.DataRowBuilder)
             MyBase.New(builder)
         End Sub
-        Public ReadOnly Property RSS_ID As Guid
-            Get
-                Return Me.Field(Of Guid)("RSS_ID")
-            End Get
-        End Property
         Public ReadOnly Property ITEM_ID As Guid
             Get
                 Return Me.Field(Of Guid)("ITEM_ID")
@@ -394,26 +349,6 @@ Partial Public Class RssDbDataSet
         Public ReadOnly Property REMOVED As Boolean
             Get
                 Return Me.Field(Of Boolean)("REMOVED")
-            End Get
-        End Property
-        Public ReadOnly Property INSERT_DATE As Date
-            Get
-                Return Me.Field(Of Date)("INSERT_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property INSERT_UID As String
-            Get
-                Return Me.Field(Of String)("INSERT_UID")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_DATE As Date
-            Get
-                Return Me.Field(Of Date)("UPDATE_DATE")
-            End Get
-        End Property
-        Public ReadOnly Property UPDATE_UID As String
-            Get
-                Return Me.Field(Of String)("UPDATE_UID")
             End Get
         End Property
     End Class

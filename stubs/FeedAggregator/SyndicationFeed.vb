@@ -111,8 +111,15 @@ Public Class SyndicationFeed
     End Function
 End Class
 
+''' <summary>
+''' The items of a loaded feed.
+''' </summary>
+Public MustInherit Class FeedOf(Of TItem)
+    Public Property Items As List(Of TItem)
+End Class
+
 Public Class RSSFeed
-    Public Property Items As List(Of RSSFeedItem)
+    Inherits FeedOf(Of RSSFeedItem)
 End Class
 
 Public Class RSSFeedItem
@@ -122,7 +129,7 @@ Public Class RSSFeedItem
 End Class
 
 Public Class AtomFeed
-    Public Property Items As List(Of AtomFeedItem)
+    Inherits FeedOf(Of AtomFeedItem)
 End Class
 
 Public Class AtomFeedItem
@@ -134,24 +141,18 @@ Public Class AtomFeedItem
 End Class
 
 Public Class MediaRSSFeed
-    Public Property Items As List(Of MediaRSSFeedItem)
+    Inherits FeedOf(Of MediaRSSFeedItem)
 End Class
 
 Public Class MediaRSSFeedItem
-    Public Property Title As String
-    Public Property Description As String
-    Public Property Url As String
+    Inherits RSSFeedItem
     Public Property ImageUrl As String
 End Class
 
 Public Class YoutubeFeed
-    Public Property Items As List(Of YoutubeFeedItem)
+    Inherits FeedOf(Of YoutubeFeedItem)
 End Class
 
 Public Class YoutubeFeedItem
-    Public Property Id As String
-    Public Property Title As String
-    Public Property Description As String
-    Public Property Url As String
-    Public Property ImageUrl As String
+    Inherits AtomFeedItem
 End Class
