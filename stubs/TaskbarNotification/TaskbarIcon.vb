@@ -33,12 +33,14 @@ Public Class TaskbarIcon
     ''' <summary>
     ''' Text shown when the mouse rests on the icon (at most 63 characters).
     ''' </summary>
+    Public Shared ReadOnly ToolTipTextProperty As DependencyProperty = DependencyProperty.Register("ToolTipText", GetType(String), GetType(TaskbarIcon),
+        New PropertyMetadata(Nothing, Sub(d, e) CType(d, TaskbarIcon)._notifyIcon.Text = CStr(e.NewValue)))
     Public Property ToolTipText As String
         Get
-            Return _notifyIcon.Text
+            Return CStr(GetValue(ToolTipTextProperty))
         End Get
         Set(value As String)
-            _notifyIcon.Text = value
+            SetValue(ToolTipTextProperty, value)
         End Set
     End Property
 
