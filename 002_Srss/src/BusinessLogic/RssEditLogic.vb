@@ -70,12 +70,14 @@ Public Class RssEditLogic
             DialogUtil.ShowDialogOk(DialogUtil.MessageKind.Information, XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.RssEditLogicEmptyURL))
             Exit Sub
         End If
-        If Not SyndicationFeed.IsValidFeed(_vm.RssUrl) Then
+        ' One fetch both checks the URL and tells the kind of feed.
+        Try
+            _itemType = SyndicationFeed.Load(_vm.RssUrl).FeedType.ToString()
+        Catch ex As Exception
             _vm.UrlChecked = False
             DialogUtil.ShowDialogOk(DialogUtil.MessageKind.Information, XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.RssEditLogicErrorURL))
             Exit Sub
-        End If
-        _itemType = SyndicationFeed.Load(_vm.RssUrl).FeedType.ToString()
+        End Try
         _vm.BackupUrl = _vm.RssUrl
         _vm.UrlChecked = True
         DialogUtil.ShowDialogOk(DialogUtil.MessageKind.Information, XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.RssEditLogicCheckURL))
