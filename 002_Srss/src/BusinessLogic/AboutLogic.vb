@@ -11,6 +11,7 @@ Namespace BusinessLogic
 Public Class AboutLogic
     Inherits PelveNex.BusinessLogic.AbstractBusinessLogic
 
+    Private Const LICENSE_FOLDER As String = "License"
     Private _vm As AboutViewModel
 
     Public Overrides ReadOnly Property ViewModel As AbstractViewModel
@@ -32,11 +33,12 @@ Public Class AboutLogic
             _vm.ProductCopyRight = .Copyright
         End With
         _vm.ProductLicense = XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.ThisAppLicense)
-        ' The libraries the build ships beside Srss.exe. Their licence texts are not in the
-        ' repository, so the entries carry none.
+        ' The libraries the build ships beside Srss.exe, each with its licence text from the
+        ' License folder beside it.
+        Dim licenseFolder = IO.Path.Combine(My.Application.Info.DirectoryPath, LICENSE_FOLDER)
         _vm.Components = New SoftwareLicenseCollection From {
-            New SoftwareLicenseModel("System.Data.SQLite", "Public Domain", "Public Domain", Nothing),
-            New SoftwareLicenseModel("SQLitePCLRaw.lib.e_sqlite3", "Apache-2.0", "Copyright 2014-2024 SourceGear, LLC", Nothing)
+            New SoftwareLicenseModel("System.Data.SQLite", "Public Domain", "Public Domain", IO.File.ReadAllText(IO.Path.Combine(licenseFolder, "SQLite.txt"))),
+            New SoftwareLicenseModel("SQLitePCLRaw.lib.e_sqlite3", "Apache-2.0", "Copyright 2014-2024 SourceGear, LLC", IO.File.ReadAllText(IO.Path.Combine(licenseFolder, "Apache-2.0.txt")))
         }
     End Sub
 
