@@ -41,16 +41,22 @@ Public Class MvvmTests
         Assert.Equal({"tray"}, closed)
     End Sub
 
+    ''' <summary>
+    ''' The side button follows the tray: it opens no second sidebar while a window is open.
+    ''' </summary>
     <Fact>
     Public Sub TrayCommandsAreDisabledWhileAWindowIsOpen()
         Dim vm As New StartUpViewModel
+        vm.SideButtonViewModel = New SideButtonViewModel With {.StartupLogic = CType(vm.BusinessLogic, StartUpLogic)}
         Dim changed = 0
         AddHandler vm.OptionICommand.CanExecuteChanged, Sub(sender, e) changed += 1
+        AddHandler vm.SideButtonViewModel.ButtonClick.CanExecuteChanged, Sub(sender, e) changed += 10
         Assert.True(vm.OptionICommand.CanExecute(Nothing))
+        Assert.True(vm.SideButtonViewModel.ButtonClick.CanExecute(Nothing))
         vm.IsMainWindowOpen = True
         vm.CommandExecuteCheck()
-        Assert.Equal(1, changed)
-        Assert.All({vm.ShowSidebarICommand, vm.OptionICommand, vm.ShowAboutICommand, vm.LocalizeICommand, vm.OpenHelpICommand, vm.EndAppICommand},
+        Assert.Equal(11, changed)
+        Assert.All({vm.ShowSidebarICommand, vm.OptionICommand, vm.ShowAboutICommand, vm.LocalizeICommand, vm.OpenHelpICommand, vm.EndAppICommand, vm.SideButtonViewModel.ButtonClick},
                    Sub(c) Assert.False(c.CanExecute(Nothing)))
         Assert.True(vm.Initialized.CanExecute(Nothing))
     End Sub

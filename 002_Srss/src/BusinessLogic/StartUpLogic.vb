@@ -76,9 +76,8 @@ Public Class StartUpLogic
 
     'サイドバーウィンドウが閉じられるときのイベントをキャッチして後処理を行います。
     Private Sub RemoveViewModelSideBar(sender As Object, e As EventArgs)
-        ' The handler is detached before the reference is cleared, because once it is Nothing the
-        ' handler can no longer be reached.
-        RemoveHandler CType(_vm.SideBarViewModel, AbstractViewModel).CloseWindowEvent, AddressOf RemoveViewModelSideBar
+        ' sender is the sidebar window that has closed, by its own close or by Alt+F4.
+        RemoveHandler CType(sender, Window).Closed, AddressOf RemoveViewModelSideBar
         _vm.SideBarViewModel = Nothing
         _vm.IsMainWindowOpen = False
         _vm.CommandExecuteCheck()
@@ -136,7 +135,7 @@ Public Class StartUpLogic
         ' Shown modeless, so that the close handler below is attached while the sidebar is open.
         Dim avm As AbstractViewModel = RaiseShowWindowEvent(GetType(SideBarWindow), _vm.WindowInstance, False)
         _vm.SideBarViewModel = avm
-        AddHandler CType(_vm.SideBarViewModel, AbstractViewModel).CloseWindowEvent, AddressOf RemoveViewModelSideBar
+        AddHandler avm.WindowInstance.Closed, AddressOf RemoveViewModelSideBar
 
     End Sub
 

@@ -63,7 +63,8 @@ Namespace ViewModel
 
         Public Sub New()
             Loaded = New GenericCommand(Sub() Return, Function(param) True, Me)
-            ButtonClick = New GenericCommand(Sub() Return, Function(param) True, Me)
+            ' Like the tray commands, a click opens nothing while a window opened from the tray is open.
+            ButtonClick = New GenericCommand(Sub() Return, Function(param) StartupLogic Is Nothing OrElse Not CType(StartupLogic.ViewModel, StartUpViewModel).IsMainWindowOpen, Me)
         End Sub
 
         ''' <summary>

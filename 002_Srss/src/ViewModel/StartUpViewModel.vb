@@ -55,5 +55,13 @@ Namespace ViewModel
             EndAppICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
             ShowContextMenuICommand = New GenericCommand(Sub() Return, Function(param) True, Me)
         End Sub
+
+        ''' <summary>
+        ''' The side button follows the tray commands.
+        ''' </summary>
+        Public Overrides Sub CommandExecuteCheck()
+            MyBase.CommandExecuteCheck()
+            If SideButtonViewModel IsNot Nothing Then SideButtonViewModel.CommandExecuteCheck()
+        End Sub
     End Class
 End Namespace

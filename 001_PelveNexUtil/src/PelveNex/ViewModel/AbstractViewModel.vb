@@ -47,7 +47,7 @@ Public MustInherit Class AbstractViewModel
     ''' <summary>
     ''' Makes every command of this view model ask its CanExecute again.
     ''' </summary>
-    Public Sub CommandExecuteCheck()
+    Public Overridable Sub CommandExecuteCheck()
         For Each p As PropertyInfo In GetCommandProperties()
             Dim command = TryCast(p.GetValue(Me), GenericCommand)
             If command IsNot Nothing Then
