@@ -14,7 +14,7 @@ Class Application
     Public ReadOnly Property Info As New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(GetType(Application).Assembly)
 
     ''' <summary>
-    ''' 起動処理: waits for the process that restarted this one ("srss &lt;pid&gt;"), prepares the
+    ''' Startup: waits for the process that restarted this one ("srss &lt;pid&gt;"), prepares the
     ''' database and the messages, and shows the tray window.
     ''' </summary>
     Private Sub Application_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup

@@ -2,7 +2,7 @@ Imports System.Windows.Controls
 Imports Srss.ViewModel
 
 ''' <summary>
-''' サイドバーウインドウ: window events are passed to the view model's commands.
+''' サイドバーウインドウ（ウインドウのイベントはViewModelのコマンドに渡す）
 ''' </summary>
 Public Class SideBarWindow
 

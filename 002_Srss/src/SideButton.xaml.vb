@@ -6,7 +6,7 @@ Imports Srss.ViewModel
 Public Class SideButton
 
     ''' <summary>
-    ''' 読込時のコマンド (the size is known once loaded)
+    ''' 読込時のコマンド（サイズは読込後に決まる）
     ''' </summary>
     Private Sub SideButton_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
         CType(DataContext, SideButtonViewModel).Loaded.Execute(Nothing)

@@ -32,7 +32,7 @@ Public Class StartUp
     End Sub
 
     ''' <summary>
-    ''' 新着通知: one line per feed in a balloon on the tray icon (none when no listed feed has items).
+    ''' 新着通知: サービスごとに1行をアイコンのバルーンに表示する（一覧にあるサービスの新着がなければ表示しない）
     ''' </summary>
     Private Sub ShowPopup(sender As Object, e As Model.EventArg.TaskTrayIconPopupEventArgs)
         If e.ItemInfos.Count = 0 Then Return

@@ -24,7 +24,7 @@ Public Class MvvmTests
     End Sub
 
     ''' <summary>
-    ''' 終了: the side button closes first, then the tray window.
+    ''' Exit: the side button closes first, then the tray window.
     ''' </summary>
     <Fact>
     Public Sub EndAppClosesTheSideButtonThenTheTray()

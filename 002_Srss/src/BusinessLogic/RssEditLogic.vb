@@ -42,8 +42,10 @@ Public Class RssEditLogic
             _vm.Hour = CInt(.UPDATE_INTERVAL \ 3600)
             _vm.Minute = CInt((.UPDATE_INTERVAL Mod 3600) \ 60)
             If .Keywords IsNot Nothing Then
-                If .Keywords.Count > 0 Then _vm.Keyword1 = .Keywords(0).KeywordItem.KEYWORD_TEXT
-                If .Keywords.Count > 1 Then _vm.Keyword2 = .Keywords(1).KeywordItem.KEYWORD_TEXT
+                ' KEYWORD_PRIORITY is the keyword's position, Keyword1 first.
+                Dim keywords = .Keywords.OrderBy(Function(k) k.KEYWORD_PRIORITY).ToList()
+                If keywords.Count > 0 Then _vm.Keyword1 = keywords(0).KeywordItem.KEYWORD_TEXT
+                If keywords.Count > 1 Then _vm.Keyword2 = keywords(1).KeywordItem.KEYWORD_TEXT
             End If
         End With
     End Sub
@@ -93,7 +95,8 @@ Public Class RssEditLogic
 
     ''' <summary>
     ''' Writes the fields into Service: the description names the feed (the URL when there is
-    ''' none), the interval is stored in seconds and each keyword given becomes a keyword with its item.
+    ''' none), the interval is stored in seconds and each keyword given becomes a keyword with its item,
+    ''' its position as KEYWORD_PRIORITY.
     ''' </summary>
     Public Sub OkButton(param As Object)
         Dim interval = (_vm.Hour * 60L + _vm.Minute) * 60L
@@ -109,12 +112,11 @@ Public Class RssEditLogic
             .ENABELED = True
             .ITEM_TYPE = If(_itemType, .ITEM_TYPE)
             Dim rssId = .RSS_ID
-            .Keywords = (From text In {_vm.Keyword1, _vm.Keyword2}
-                         Where Not String.IsNullOrEmpty(text)
-                         Select CType(New RssServiceKeywordModel With {
-                             .RSS_ID = rssId, .ENABELED = True, .COMMENT = String.Empty,
-                             .KeywordItem = New RssServiceKeywordItemModel With {.RSS_ID = rssId, .KEYWORD_TEXT = text}
-                         }, IRssServiceKeyword)).ToList()
+            .Keywords = {_vm.Keyword1, _vm.Keyword2}.Where(Function(text) Not String.IsNullOrEmpty(text)).
+                Select(Function(text, priority) CType(New RssServiceKeywordModel With {
+                    .RSS_ID = rssId, .ENABELED = True, .COMMENT = String.Empty, .KEYWORD_PRIORITY = priority,
+                    .KeywordItem = New RssServiceKeywordItemModel With {.RSS_ID = rssId, .KEYWORD_TEXT = text}
+                }, IRssServiceKeyword)).ToList()
         End With
         _vm.IsOk = True
         RaiseCloseWindowEvent()

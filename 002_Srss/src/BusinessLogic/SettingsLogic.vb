@@ -43,7 +43,7 @@ Public Class SettingsLogic
     End Sub
 
     ''' <summary>
-    ''' 新規登録: a confirmed feed is saved and polled from now on.
+    ''' New feed: a confirmed feed is saved and polled from now on.
     ''' </summary>
     Public Sub CreateService(param As Object)
         Dim edit As RssEditViewModel = RaiseShowWindowEvent(GetType(RssEdit), Nothing, True)
@@ -65,8 +65,8 @@ Public Class SettingsLogic
             Dim sRss = SrssSinglton.GetInstance
             sRss.SettingsSave()
             sRss.UpdateRssService(service.RSS_ID)
-            ' Replacing the item makes the list show the changed name and URL.
-            _vm.Service(_vm.Service.IndexOf(service)) = service
+            ' The feed raises no change notice, so the list is refreshed to show its new name and URL.
+            System.Windows.Data.CollectionViewSource.GetDefaultView(_vm.Service).Refresh()
         End If
     End Sub
 
@@ -104,7 +104,7 @@ Public Class SettingsLogic
     End Sub
 
     ''' <summary>
-    ''' その他の設定を保存する. Both counts must be at least 1, and no more items can be listed
+    ''' Saves the other settings. Both counts must be at least 1, and no more items can be listed
     ''' than are kept.
     ''' </summary>
     Public Sub SaveSetting(param As Object)
