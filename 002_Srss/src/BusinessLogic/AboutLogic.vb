@@ -35,10 +35,10 @@ Public Class AboutLogic
         _vm.ProductLicense = XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.ThisAppLicense)
         ' The libraries the build ships beside Srss.exe, each with its licence text from the
         ' License folder beside it.
-        Dim licenseFolder = IO.Path.Combine(My.Application.Info.DirectoryPath, LICENSE_FOLDER)
+        Dim licenseText = Function(file As String) IO.File.ReadAllText(IO.Path.Combine(My.Application.Info.DirectoryPath, LICENSE_FOLDER, file))
         _vm.Components = New SoftwareLicenseCollection From {
-            New SoftwareLicenseModel("System.Data.SQLite", "Public Domain", "Public Domain", IO.File.ReadAllText(IO.Path.Combine(licenseFolder, "SQLite.txt"))),
-            New SoftwareLicenseModel("SQLitePCLRaw.lib.e_sqlite3", "Apache-2.0", "Copyright 2014-2024 SourceGear, LLC", IO.File.ReadAllText(IO.Path.Combine(licenseFolder, "Apache-2.0.txt")))
+            New SoftwareLicenseModel("System.Data.SQLite", "Public Domain", "Public Domain", licenseText("SQLite.txt")),
+            New SoftwareLicenseModel("SQLitePCLRaw.lib.e_sqlite3", "Apache-2.0", "Copyright 2014-2024 SourceGear, LLC", licenseText("Apache-2.0.txt"))
         }
     End Sub
 

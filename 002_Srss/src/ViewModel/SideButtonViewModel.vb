@@ -62,7 +62,7 @@ Namespace ViewModel
         Public Property ButtonClick As ICommand
 
         Public Sub New()
-            Loaded = New GenericCommand(Sub() Return, Function(param) True, Me)
+            Loaded = New GenericCommand(Me)
             ' Like the tray commands, a click opens nothing while a window opened from the tray is open.
             ButtonClick = New GenericCommand(Sub() Return, Function(param) StartupLogic Is Nothing OrElse Not CType(StartupLogic.ViewModel, StartUpViewModel).IsMainWindowOpen, Me)
         End Sub

@@ -46,14 +46,14 @@ Namespace ViewModel
 
         Public Sub New()
             Dim trayCommandEnabled = Function(param As Object) Not IsMainWindowOpen
-            Initialized = New GenericCommand(Sub() Return, Function(param) True, Me)
+            Initialized = New GenericCommand(Me)
             ShowSidebarICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
             OptionICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
             ShowAboutICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
             LocalizeICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
             OpenHelpICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
             EndAppICommand = New GenericCommand(Sub() Return, trayCommandEnabled, Me)
-            ShowContextMenuICommand = New GenericCommand(Sub() Return, Function(param) True, Me)
+            ShowContextMenuICommand = New GenericCommand(Me)
         End Sub
 
         ''' <summary>

@@ -34,7 +34,7 @@ Namespace ViewModel
         Public Property CloseCommand As ICommand
 
         Public Sub New()
-            CloseCommand = New GenericCommand(Sub() Return, Function(param) True, Me)
+            CloseCommand = New GenericCommand(Me)
         End Sub
 
         ''' <summary>
