@@ -18,13 +18,14 @@ Public Class ScreenUtil
 
 #Region "Public"
     ''' <summary>
-    ''' Places the window at the bottom-right of the work area using its size only; GetWorkPostion
-    ''' gives the origin. Height and Width must be set, because an automatic size is NaN.
+    ''' Places the window at the bottom-right of the work area, from its origin (GetWorkPostion) and
+    ''' size. Height and Width must be set, because an automatic size is NaN.
     ''' </summary>
     Public Shared Sub SetWindowPosition(window As System.Windows.Window)
         Dim area = GetWorkArea(window)
-        Dim top = area.Height - window.Height
-        Dim left = area.Width - window.Width
+        Dim origin = GetWorkPostion(window)
+        Dim top = origin.Y + area.Height - window.Height
+        Dim left = origin.X + area.Width - window.Width
         window.Top = top
         window.Left = left
     End Sub
@@ -54,11 +55,11 @@ Public Class ScreenUtil
     ''' </summary>
     Public Shared Function GetTaskbarLocation(window As System.Windows.Window) As TaskbarLocation
         Dim currentScreen = GetScreen(window)
-        If currentScreen.WorkingArea.Left > 0 Then
+        If currentScreen.WorkingArea.Left > currentScreen.Bounds.Left Then
             Return TaskbarLocation.Left
         ElseIf currentScreen.WorkingArea.Right < currentScreen.Bounds.Right Then
             Return TaskbarLocation.Right
-        ElseIf currentScreen.WorkingArea.Top > 0 Then
+        ElseIf currentScreen.WorkingArea.Top > currentScreen.Bounds.Top Then
             Return TaskbarLocation.Top
         ElseIf currentScreen.WorkingArea.Bottom < currentScreen.Bounds.Bottom Then
             Return TaskbarLocation.Bottom

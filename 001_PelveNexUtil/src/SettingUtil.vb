@@ -22,7 +22,6 @@ Public Class SettingUtil(Of T1)
     Private Shared _setting As SettingUtil(Of T1)
     Public Shared Function GetInstance() As SettingUtil(Of T1)
         If _setting Is Nothing Then
-            _setting = New SettingUtil(Of T1)
             Dim folder = GetSettingFolder()
             If Not System.IO.Directory.Exists(folder) Then
                 System.IO.Directory.CreateDirectory(folder)
@@ -34,6 +33,8 @@ Public Class SettingUtil(Of T1)
                 ' T1 needs a public parameterless constructor, both here and for XmlSerializer.
                 _data = Activator.CreateInstance(Of T1)()
             End If
+            ' Set only once the data is read, so a file that fails to read is read again next time.
+            _setting = New SettingUtil(Of T1)
         End If
         Return _setting
     End Function

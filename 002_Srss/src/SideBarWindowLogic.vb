@@ -324,7 +324,7 @@ Public Class SideBarWindowLogic
                     _vm.Top = workPosition.Y
                 Case TaskbarLocation.Top
                     _vm.Height = workArea.Height
-                    _vm.Top = 0
+                    _vm.Top = workPosition.Y
                 Case Else
                     _vm.Height = screenArea.Height
                     _vm.Top = 0

@@ -62,6 +62,7 @@ Public Class PelveNexUtilTests
         Dim value = Guid.NewGuid().ToString()
         TestDb.InNewDomain(AddressOf SaveSetting, value)
         TestDb.InNewDomain(AddressOf ReadSetting, value)
+        TestDb.InNewDomain(AddressOf ReadAgainAfterAFailedRead, value)
     End Sub
 
     Private Shared Sub SaveSetting()
@@ -72,6 +73,19 @@ Public Class PelveNexUtilTests
 
     Private Shared Sub ReadSetting()
         Assert.Equal(CStr(TestDb.Data), SettingUtil(Of SampleSetting).GetInstance().Setting.Name)
+    End Sub
+
+    ''' <summary>
+    ''' A half-written file fails the first read; once it is whole again, the next call reads it.
+    ''' </summary>
+    Private Shared Sub ReadAgainAfterAFailedRead()
+        Dim product = New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(GetType(XmlMessageUtil).Assembly)
+        Dim file = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), product.CompanyName, product.ProductName, "Setting", "data.xml")
+        Dim whole = IO.File.ReadAllText(file)
+        IO.File.WriteAllText(file, whole.Substring(0, whole.Length \ 2))
+        Assert.Throws(Of InvalidOperationException)(Function() SettingUtil(Of SampleSetting).GetInstance())
+        IO.File.WriteAllText(file, whole)
+        ReadSetting()
     End Sub
 
     <Fact>

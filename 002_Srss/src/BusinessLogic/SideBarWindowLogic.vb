@@ -834,10 +834,11 @@ Namespace BusinessLogic
             ' ActualHeight and ActualWidth are only meaningful after layout, which is why this
             ' runs on Loaded. With a work area 1040 high and a 200-high button, Top is 420.
             Dim workArea = ScreenUtil.GetWorkArea(window)
+            Dim workPosition = ScreenUtil.GetWorkPostion(window)
 
             ' ボタンウインドウを右端中央に表示する
-            _vm.Top = (workArea.Height - window.ActualHeight) / 2
-            _vm.Left = workArea.Width - window.ActualWidth
+            _vm.Top = workPosition.Y + (workArea.Height - window.ActualHeight) / 2
+            _vm.Left = workPosition.X + workArea.Width - window.ActualWidth
 
             _vm.TopMost = True
 

@@ -220,6 +220,7 @@ Public Class SrssSinglton
                                             RaiseEvent NewItems(Me, New Model.EventArg.RssStockEventArgs With {.Stocks = newStockList})
                                         End If
                                     Catch ex As Exception
+                                        LogUtil.EntryLog(ex)
                                     End Try
                                 End If
                             End Sub)

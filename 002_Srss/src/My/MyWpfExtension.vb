@@ -101,11 +101,15 @@ Namespace My
                     Else
                         s_WindowBeingCreated = New Global.System.Collections.Hashtable
                     End If
-                    ' The type is marked before the constructor runs, so any re-entry from that
-                    ' constructor is caught by the check above.
+                    ' The type is marked while the constructor runs, so any re-entry from that
+                    ' constructor is caught by the check above, and unmarked once it has ended.
                     s_WindowBeingCreated.Add(GetType(T), Nothing)
-                    ' The New constraint on T is what permits this parameterless construction.
-                    Return New T()
+                    Try
+                        ' The New constraint on T is what permits this parameterless construction.
+                        Return New T()
+                    Finally
+                        s_WindowBeingCreated.Remove(GetType(T))
+                    End Try
                 Else
                     ' An existing instance is handed back unchanged, so each property gives the
                     ' same window until it is set to Nothing.

@@ -78,7 +78,9 @@ Public Class DbUtil
                 If PelveNex.Util.DialogUtil.ShowDialogYesNo(PelveNex.Util.DialogUtil.MessageKind.Confirm, s) = MessageBoxResult.No Then
                     ret = False
                 Else
-                    System.IO.File.Copy(OriginalDBFilePath, DbFilePath)
+                    System.IO.File.Copy(OriginalDBFilePath, DbFilePath, True)
+                    ' The open transaction still holds the replaced file's pages; a new one reads the copy.
+                    db.RollBack()
 
                     If (IO.File.GetAttributes(DbFilePath) And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then
                         IO.File.SetAttributes(DbFilePath, IO.FileAttributes.ReadOnly Xor IO.File.GetAttributes(DbFilePath))

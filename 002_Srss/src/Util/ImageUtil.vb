@@ -12,7 +12,11 @@ Public Class ImageUtil
     Using fileStream As FileStream = New FileStream(path, FileMode.Open)
       Using streamReader As StreamReader = New StreamReader(fileStream, encode)
 
-        bitmap = CType(Drawing.Image.FromStream(fileStream), Drawing.Bitmap)
+        ' The bitmap reads its stream for as long as it lives, so it gets a copy in memory that
+        ' stays open after the file is closed.
+        Dim memory As New MemoryStream()
+        fileStream.CopyTo(memory)
+        bitmap = CType(Drawing.Image.FromStream(memory), Drawing.Bitmap)
 
       End Using
     End Using

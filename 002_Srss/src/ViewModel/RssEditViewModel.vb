@@ -189,8 +189,8 @@ Namespace ViewModel
         Public Property ChangeURL As ICommand
 
         Public Sub New()
-            ' A new subscription gets a fresh RSS_ID. SetInitializeData replaces this model, ID
-            ' included.
+            ' A new subscription gets a fresh RSS_ID. SetInitializeData with data replaces this
+            ' model, ID included.
             Service = New RssServiceModel()
             Service.RSS_ID = Guid.NewGuid()
 
@@ -248,8 +248,8 @@ Namespace ViewModel
 
         Public Overrides Sub SetInitializeData(data As Object)
             ' DirectCast throws InvalidCastException when data is neither Nothing nor a
-            ' RssServiceModel. Nothing casts to Nothing.
-            Service = DirectCast(data, RssServiceModel)
+            ' RssServiceModel. With no data, the new model built in New is kept.
+            If data IsNot Nothing Then Service = DirectCast(data, RssServiceModel)
 
             ' Passed data means an existing subscription. Its address is treated as already
             ' checked, so Ok is enabled immediately. With no data, UrlChecked keeps its current

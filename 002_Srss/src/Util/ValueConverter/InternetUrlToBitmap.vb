@@ -9,14 +9,15 @@ Public Class InternetUrlToBitmap
     Implements IValueConverter
 
     ''' <summary>
-    ''' Downloads the image on the calling thread and blocks it until the download finishes. Any
-    ''' failure, including a bad URL or data that is not an image, gives Nothing.
+    ''' Downloads the image on a pool thread and blocks the calling thread until the download
+    ''' finishes, so the completion is not posted to the blocked thread. Any failure, including a
+    ''' bad URL or data that is not an image, gives Nothing.
     ''' </summary>
     Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.Convert
         Try
             If Not String.IsNullOrEmpty(CStr(value)) Then
                 Using web As New WebClient
-                    Dim taskByte As Task(Of Byte()) = web.DownloadDataTaskAsync(CStr(value))
+                    Dim taskByte As Task(Of Byte()) = Task.Run(Function() web.DownloadDataTaskAsync(CStr(value)))
                     taskByte.Wait()
                     Using stream As New MemoryStream(taskByte.Result)
                         Using bitmap As New Bitmap(stream)
