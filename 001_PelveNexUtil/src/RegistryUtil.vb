@@ -103,8 +103,6 @@ Public Class RegistryUtil
     ''' DeleteSubKeyTree throws if the key does not exist.
     ''' </summary>
     Public Shared Sub RemoveExtention(extension As String, product As Microsoft.VisualBasic.ApplicationServices.AssemblyInfo)
-        Dim fileType As String = GetFileType(product)
-
         With Microsoft.Win32.Registry.ClassesRoot
             .DeleteSubKeyTree(extension)
             .Close()
@@ -130,8 +128,8 @@ Public Class RegistryUtil
         Dim rtn As Boolean
         Using regKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(extension)
             If regKey IsNot Nothing Then
-                Dim afterString = CStr(regKey.GetValue(String.Empty))
-                If (My.Application.Info.ProductName & ".0").Equals(afterString) Then
+                Dim fileType = CStr(regKey.GetValue(String.Empty))
+                If (My.Application.Info.ProductName & ".0").Equals(fileType) Then
                     rtn = True
                 Else
                     rtn = False

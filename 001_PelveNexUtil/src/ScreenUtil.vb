@@ -84,15 +84,15 @@ Public Class ScreenUtil
     ''' DPI path runs.
     ''' </summary>
     Private Shared Function GetDpi(window As System.Windows.Window) As Double
-        Dim hWnd = MonitorFromWindow(New System.Windows.Interop.WindowInteropHelper(window).Handle, MonitorDefaultTo.MONITOR_DEFAULTTOPRIMARY)
-        Dim win8 = Environment.OSVersion.Version
-        If (win8.Major = 6 AndAlso win8.Minor = 3) OrElse (win8.Major = 10 AndAlso win8.Minor = 0) Then
-            Dim X As UInt32 = 0
-            Dim Y As UInt32 = 0
+        Dim hMonitor = MonitorFromWindow(New System.Windows.Interop.WindowInteropHelper(window).Handle, MonitorDefaultTo.MONITOR_DEFAULTTOPRIMARY)
+        Dim version = Environment.OSVersion.Version
+        If (version.Major = 6 AndAlso version.Minor = 3) OrElse (version.Major = 10 AndAlso version.Minor = 0) Then
+            Dim dpiX As UInt32 = 0
+            Dim dpiY As UInt32 = 0
             ' GetDpiForMonitor exists in SHCore.dll only from Windows 8.1 on, hence the version
             ' check. PreserveSig False turns a failing HRESULT into an exception.
-            GetDpiForMonitor(hWnd, MonitorDpiType.MDT_EFFECTIVE_DPI, Y, X)
-            Return X / DEFAULT_DPI
+            GetDpiForMonitor(hMonitor, MonitorDpiType.MDT_EFFECTIVE_DPI, dpiX, dpiY)
+            Return dpiY / DEFAULT_DPI
         Else
             ' The fallback uses the desktop's system DPI, which is the same for every monitor.
             Using dev = System.Drawing.Graphics.FromHwnd(IntPtr.Zero)

@@ -9,7 +9,7 @@ Imports System.Xml
 Public Class XmlMessageUtil
     Private Const XPATH_DEFINE As String = "/Root/Items/Item[@id = '$1']/Label"
     Private Const LANGUAGE_FILE_FOLDER As String = "Language"
-    Private Const LANGUAGE_FILE_CLUTURE As String = "Message.$1.xml"
+    Private Const LANGUAGE_FILE_CULTURE As String = "Message.$1.xml"
     Private Const LANGUAGE_FILE_DEFAULT As String = "Message.xml"
     Private Shared _xmlDefault As XmlDocument
     Private Shared _xmlCulture As XmlDocument
@@ -28,7 +28,7 @@ Public Class XmlMessageUtil
             _xmlFileName = Path.GetFileName(xmlPath)
         End If
         If _xmlCulture Is Nothing AndAlso Not String.IsNullOrEmpty(languageName) AndAlso Not _initialize Then
-            Dim xmlPath = Path.Combine(baseFolder, LANGUAGE_FILE_CLUTURE).Replace("$1", languageName.Trim())
+            Dim xmlPath = Path.Combine(baseFolder, LANGUAGE_FILE_CULTURE).Replace("$1", languageName.Trim())
             If System.IO.File.Exists(xmlPath) Then
                 _xmlCulture = New XmlDocument
                 _xmlCulture.Load(xmlPath)
@@ -87,9 +87,9 @@ Public Class XmlMessageUtil
         Dim rtn = GetMessageAsAid(messageId, Thread.CurrentThread.CurrentUICulture)
         ' Placeholders are numbered from 1: the i-th argument replaces REPLACE_STRING with "@" set
         ' to i+1. An empty array returns the label unchanged.
-        For i = 0 To msgs.Length - 1 Step 1
-            Dim keyhold = My.Resources.CommonResource.REPLACE_STRING.Replace("@", (i + 1).ToString)
-            rtn = rtn.Replace(keyhold.ToString, msgs(i))
+        For i = 0 To msgs.Length - 1
+            Dim placeholder = My.Resources.CommonResource.REPLACE_STRING.Replace("@", (i + 1).ToString)
+            rtn = rtn.Replace(placeholder, msgs(i))
         Next
         Return rtn
     End Function

@@ -33,9 +33,9 @@ Public Class SystemIconToImageSource
             If Not String.IsNullOrEmpty(DirectCast(parameter, String)) Then
                 flag = DirectCast(flagType.GetField(parameter.ToString()).GetValue(Nothing), NativeMethods.SHGSI)
             End If
-            Dim imageSouce = NativeMethods.GetImageSource(NativeMethods.GetSystemIcon(iconId, flag).ToBitmap())
-            _iconCache.Add(key.ToString(), imageSouce)
-            Return imageSouce
+            Dim imageSource = NativeMethods.GetImageSource(NativeMethods.GetSystemIcon(iconId, flag).ToBitmap())
+            _iconCache.Add(key.ToString(), imageSource)
+            Return imageSource
         End If
     End Function
 

@@ -29,20 +29,18 @@ Public Class XamlToImageSource
             End Using
         End Using
 
-        Using bm = System.Drawing.Graphics.FromHwnd(System.IntPtr.Zero)
-            Dim pixelSize = CInt(parameter)
-            vb.Width = pixelSize
-            vb.Height = pixelSize
-            ' The Viewbox is not in a visual tree, so it must be measured and arranged by hand
-            ' before Render, or nothing is drawn.
-            vb.Measure(New System.Windows.Size(pixelSize, pixelSize))
-            vb.Arrange(New System.Windows.Rect(0, 0, pixelSize, pixelSize))
-            vb.UpdateLayout()
-            ' At 96 DPI one unit equals one pixel, so a parameter of 32 gives a 32 x 32 bitmap.
-            Dim bmp As New RenderTargetBitmap(pixelSize, pixelSize, 96, 96, PixelFormats.Pbgra32)
-            bmp.Render(vb)
-            Return bmp
-        End Using
+        Dim pixelSize = CInt(parameter)
+        vb.Width = pixelSize
+        vb.Height = pixelSize
+        ' The Viewbox is not in a visual tree, so it must be measured and arranged by hand
+        ' before Render, or nothing is drawn.
+        vb.Measure(New System.Windows.Size(pixelSize, pixelSize))
+        vb.Arrange(New System.Windows.Rect(0, 0, pixelSize, pixelSize))
+        vb.UpdateLayout()
+        ' At 96 DPI one unit equals one pixel, so a parameter of 32 gives a 32 x 32 bitmap.
+        Dim bmp As New RenderTargetBitmap(pixelSize, pixelSize, 96, 96, PixelFormats.Pbgra32)
+        bmp.Render(vb)
+        Return bmp
     End Function
 
     Private Function StringToMemoryStream(text As String) As MemoryStream
