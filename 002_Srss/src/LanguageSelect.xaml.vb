@@ -15,6 +15,6 @@ Public Class LanguageSelect
     ''' </summary>
     Private Sub LanguageSelect_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim vm = CType(DataContext, LanguageSelectViewModel)
-        e.Cancel = Not vm.IsCancelEnabled AndAlso Not vm.Resulat
+        e.Cancel = Not vm.IsCancelEnabled AndAlso Not vm.Result
     End Sub
 End Class

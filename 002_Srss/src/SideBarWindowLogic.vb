@@ -331,17 +331,17 @@ Public Class SideBarWindowLogic
             End Select
 
             'Left位置へアニメーションさせる
-            Dim workdLeft As Double = 0
+            Dim leftStep As Double = 0
             If _vm.Location = SideBarWindowViewModel.SideBarLocation.Right Then
                 _vm.Left = screenArea.Width
                 ' With a 1920 wide screen and Width 300, the bar starts at Left 1920, ends at
                 ' 1620, and needs 60 ticks of 5, at least 1.2 seconds at 20 ms per tick.
                 _vm.OpendLeft = screenArea.Width - _vm.Width
-                workdLeft -= 5
+                leftStep -= 5
             ElseIf _vm.Location = SideBarWindowViewModel.SideBarLocation.Left Then
                 _vm.Left = -_vm.Width
                 _vm.OpendLeft = 0
-                workdLeft += 5
+                leftStep += 5
             End If
             ' The start position is kept so Close slides back to the same off-screen point.
             _vm.ClosedLeft = _vm.Left
@@ -358,7 +358,7 @@ Public Class SideBarWindowLogic
                                        If _vm.Left = _vm.OpendLeft Then
                                            timer.IsEnabled = False
                                        Else
-                                           _vm.Left += workdLeft
+                                           _vm.Left += leftStep
                                        End If
 
                                    End Sub
@@ -399,11 +399,11 @@ Public Class SideBarWindowLogic
             End If
 
             'Left位置へアニメーションさせる
-            Dim workdLeft As Double = 0
+            Dim leftStep As Double = 0
             If _vm.Location = SideBarWindowViewModel.SideBarLocation.Right Then
-                workdLeft += 5
+                leftStep += 5
             ElseIf _vm.Location = SideBarWindowViewModel.SideBarLocation.Left Then
-                workdLeft -= 5
+                leftStep -= 5
             End If
 
             Dim timer As DispatcherTimer
@@ -422,7 +422,7 @@ Public Class SideBarWindowLogic
                                        If _vm.Left = _vm.ClosedLeft Then
                                            timer.IsEnabled = False
                                        Else
-                                           _vm.Left += workdLeft
+                                           _vm.Left += leftStep
                                        End If
                                    End Sub
 

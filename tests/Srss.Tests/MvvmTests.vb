@@ -101,7 +101,7 @@ Public Class MvvmTests
         logic.RssNewItems(Nothing, New RssStockEventArgs With {.Stocks = New List(Of IRssItemStock) From {
             stock(news.RSS_ID), stock(blog.RSS_ID), stock(news.RSS_ID), stock(Guid.NewGuid), stock(news.RSS_ID)}})
         Dim notice = Assert.Single(notices)
-        Assert.Equal(TaskTrayIconPopupEventArgs.PoputpIcon.Info, notice.Icon)
+        Assert.Equal(TaskTrayIconPopupEventArgs.PopupIcon.Info, notice.Icon)
         Assert.Equal("New items", notice.Title)
         Assert.Equal({"Blog : 1 new items", "News : 3 new items"}, notice.ItemInfos.Select(Function(i) i.ToString()).OrderBy(Function(t) t))
     End Sub

@@ -35,12 +35,12 @@ Public Class LanguageSelectLogic
             DialogUtil.ShowDialogOk(DialogUtil.MessageKind.Information, XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.SelectLogicNotSelectLanguage))
             Exit Sub
         End If
-        _vm.Resulat = True
+        _vm.Result = True
         RaiseCloseWindowEvent()
     End Sub
 
     Public Sub CANCEL_CLICK(param As Object)
-        _vm.Resulat = False
+        _vm.Result = False
         RaiseCloseWindowEvent()
     End Sub
 

@@ -33,7 +33,7 @@ Public Class StartUpLogic
         End If
         Dim arg As New Model.EventArg.TaskTrayIconPopupEventArgs
 
-        arg.Icon = Model.EventArg.TaskTrayIconPopupEventArgs.PoputpIcon.Info
+        arg.Icon = Model.EventArg.TaskTrayIconPopupEventArgs.PopupIcon.Info
         arg.Title = XmlMessageUtil.GetMessageAsAid(My.Resources.AppResource.StartUpLogicNewItems)
 
         Dim rssServices As New Dictionary(Of Guid, Model.Entity.IRssService)
@@ -162,7 +162,7 @@ Public Class StartUpLogic
         Dim langMod As LanguageSelectViewModel = RaiseShowWindowEvent(GetType(LanguageSelect), langFile, True)
 
         ' The setting is saved and the app restarts only when the selection is confirmed.
-        If langMod.Resulat Then
+        If langMod.Result Then
             sys.LanguageFile = langMod.SelectLanguage.Label
             Util.DbUtil.SaveSystemSetting(sys)
             Process.Start(RUN_SRSSKICK, Process.GetCurrentProcess.Id.ToString)

@@ -13,7 +13,7 @@ Namespace DataSet
         Implements IDisposable
 
         'ConnectionString系定数
-        Private Const CONNECTION_STRING_DARASOURCE As String = "data source="
+        Private Const CONNECTION_STRING_DATASOURCE As String = "data source="
         ''' <summary>
         ''' Key and value pairs of an SQLite connection string end with this separator.
         ''' </summary>
@@ -52,7 +52,7 @@ Namespace DataSet
 
             'コネクション生成
             Dim connection_string As New Text.StringBuilder
-            connection_string.Append(CONNECTION_STRING_DARASOURCE)
+            connection_string.Append(CONNECTION_STRING_DATASOURCE)
             ' DbPath is shared and is read only here. It must be assigned before the first
             ' instance is created, and changing it later affects only instances built after the
             ' change.
@@ -223,7 +223,7 @@ Namespace DataSet
         ''' <param name="rss_url"></param>
         ''' <param name="enabled"></param>
         ''' <param name="comment"></param>
-        ''' <param name="priolity"></param>
+        ''' <param name="priority"></param>
         ''' <param name="interval"></param>
         ''' <param name="item_type"></param>
         ''' <param name="image_url"></param>
@@ -238,7 +238,7 @@ Namespace DataSet
                                      ByVal rss_url As String,
                                      ByVal enabled As Boolean,
                                      ByVal comment As String,
-                                     ByVal priolity As Long,
+                                     ByVal priority As Long,
                                      ByVal interval As Long,
                                      ByVal item_type As String,
                                      ByVal image_url As String,
@@ -256,7 +256,7 @@ Namespace DataSet
                     rss_url,
                     enabled,
                     comment,
-                    priolity,
+                    priority,
                     interval,
                     item_type,
                     image_url,
@@ -407,7 +407,7 @@ Namespace DataSet
         ''' <param name="keyword_id"></param>
         ''' <param name="enabled"></param>
         ''' <param name="comment"></param>
-        ''' <param name="priolity"></param>
+        ''' <param name="priority"></param>
         ''' <param name="insert_date"></param>
         ''' <param name="insert_uid"></param>
         ''' <param name="update_date"></param>
@@ -417,7 +417,7 @@ Namespace DataSet
                                      ByVal keyword_id As Guid,
                                      ByVal enabled As Boolean,
                                      ByVal comment As String,
-                                     ByVal priolity As Long,
+                                     ByVal priority As Long,
                                      ByVal insert_date As DateTime,
                                      ByVal insert_uid As String,
                                      ByVal update_date As DateTime,
@@ -430,7 +430,7 @@ Namespace DataSet
                     keyword_id,
                     enabled,
                     comment,
-                    priolity,
+                    priority,
                     insert_date,
                     insert_uid,
                     update_date,

@@ -4,7 +4,7 @@ Public Class MasterUtil
     ''' <summary>
     ''' Yields 25 pairs, 0 through 24 inclusive, with key and value equal.
     ''' </summary>
-    Public Shared Function GetHowurs() As List(Of Global.System.Collections.Generic.KeyValuePair(Of Integer, Integer))
+    Public Shared Function GetHours() As List(Of Global.System.Collections.Generic.KeyValuePair(Of Integer, Integer))
         Dim rtnList As New List(Of Global.System.Collections.Generic.KeyValuePair(Of Integer, Integer))
         Dim hour As Integer = 0
         Do

@@ -82,7 +82,7 @@ Public Class LanguageSelectViewModel
   End Property
 
 
-  Public Property Resulat As Boolean
+  Public Property Result As Boolean
   Public Overloads Property Loaded As Windows.Input.ICommand
   Public Overloads Property OK_CLICK As Windows.Input.ICommand
   Public Overloads Property CANCEL_CLICK As Windows.Input.ICommand
@@ -118,8 +118,8 @@ Public Class LanguageSelectViewModel
   ''' on reading Id. Only the Id is copied; SelectLanguage is left unchanged.
   ''' </summary>
   Public Overrides Sub SetInitializeData(data As Object)
-    Dim selectId As LanguageFileModel = CType(data, LanguageFileModel)
-    Me.SelectLanguageId = selectId.Id
+    Dim language As LanguageFileModel = CType(data, LanguageFileModel)
+    Me.SelectLanguageId = language.Id
 
     Me.IsCancelEnabled = True
   End Sub

@@ -128,7 +128,7 @@ Namespace ViewModel
         ''' <summary>
         ''' Chk Hours
         ''' </summary>
-        Public Property Hours As List(Of KeyValuePair(Of Integer, Integer)) = MasterUtil.GetHowurs
+        Public Property Hours As List(Of KeyValuePair(Of Integer, Integer)) = MasterUtil.GetHours
 
         ''' <summary>
         ''' Chk Minutes

@@ -22,12 +22,12 @@ Public Class RelatedTypesAttribute
     End Property
     Dim _propertyName As String
 
-    Public ReadOnly Property DestributeObjectName As String
+    Public ReadOnly Property DestinationObjectName As String
         Get
-            Return _destributeObjectName
+            Return _destinationObjectName
         End Get
     End Property
-    Dim _destributeObjectName As String
+    Dim _destinationObjectName As String
 
     ''' <summary>
     ''' autoSet is accepted but not stored. destObjectName is not validated here.
@@ -38,7 +38,7 @@ Public Class RelatedTypesAttribute
         End If
         _relateType = relateType
         _propertyName = propertyName
-        _destributeObjectName = destObjectName
+        _destinationObjectName = destObjectName
     End Sub
 
     ''' <summary>
@@ -48,7 +48,7 @@ Public Class RelatedTypesAttribute
     Public Shared Sub SetPropertyValueToModel(sender As DependencyObject, e As DependencyPropertyChangedEventArgs)
         Dim attribute As RelatedTypesAttribute = CType(sender.GetType().GetProperty(e.Property.Name).GetCustomAttribute(GetType(RelatedTypesAttribute)), RelatedTypesAttribute)
         If Not attribute Is Nothing Then
-            Dim dest = sender.GetType().GetProperty(attribute.DestributeObjectName).GetValue(sender)
+            Dim dest = sender.GetType().GetProperty(attribute.DestinationObjectName).GetValue(sender)
             attribute.CopyPropertyValue(sender, dest)
         End If
     End Sub

@@ -88,7 +88,7 @@ Namespace Model.Entity
     End Interface
 
     Public Interface IRssProxy
-        Property ProxtPassword As String
+        Property ProxyPassword As String
         Property ProxyId As String
     End Interface
 

@@ -5,7 +5,7 @@ Namespace Model.Entity
     Public Class RssProxyModel
         Implements IRssProxy
 
-        Public Property ProxtPassword As String Implements IRssProxy.ProxtPassword
+        Public Property ProxyPassword As String Implements IRssProxy.ProxyPassword
 
         Public Property ProxyId As String Implements IRssProxy.ProxyId
 

@@ -5,16 +5,16 @@ Namespace Model.EventArg
         ''' <summary>
         ''' Defaults to None, the first enum member, when it is not set.
         ''' </summary>
-        Public Property Icon As PoputpIcon
+        Public Property Icon As PopupIcon
 
         Public Property Title As String
 
         Public Property ItemInfos As List(Of NewRssItemModel)
 
-        Public Enum PoputpIcon
+        Public Enum PopupIcon
             None
             Info
-            Warnning
+            Warning
             Err
         End Enum
     End Class
