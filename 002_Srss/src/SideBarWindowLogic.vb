@@ -337,11 +337,11 @@ Public Class SideBarWindowLogic
                 ' With a 1920 wide screen and Width 300, the bar starts at Left 1920, ends at
                 ' 1620, and needs 60 ticks of 5, at least 1.2 seconds at 20 ms per tick.
                 _vm.OpendLeft = screenArea.Width - _vm.Width
-                leftStep -= 5
+                leftStep -= SideBarWindowViewModel.MOVING_DISTANCE
             ElseIf _vm.Location = SideBarWindowViewModel.SideBarLocation.Left Then
                 _vm.Left = -_vm.Width
                 _vm.OpendLeft = 0
-                leftStep += 5
+                leftStep += SideBarWindowViewModel.MOVING_DISTANCE
             End If
             ' The start position is kept so Close slides back to the same off-screen point.
             _vm.ClosedLeft = _vm.Left
@@ -365,7 +365,7 @@ Public Class SideBarWindowLogic
 
             '表示
             _vm.Visible = Visibility.Visible
-            timer.Interval = New TimeSpan(0, 0, 0, 0, 20)
+            timer.Interval = New TimeSpan(0, 0, 0, 0, SideBarWindowViewModel.MOVING_INTERVAL)
             timer.IsEnabled = True
 
             ' The loop keeps this method suspended until a tick stops the timer, so
@@ -401,9 +401,9 @@ Public Class SideBarWindowLogic
             'Left位置へアニメーションさせる
             Dim leftStep As Double = 0
             If _vm.Location = SideBarWindowViewModel.SideBarLocation.Right Then
-                leftStep += 5
+                leftStep += SideBarWindowViewModel.MOVING_DISTANCE
             ElseIf _vm.Location = SideBarWindowViewModel.SideBarLocation.Left Then
-                leftStep -= 5
+                leftStep -= SideBarWindowViewModel.MOVING_DISTANCE
             End If
 
             Dim timer As DispatcherTimer
@@ -426,7 +426,7 @@ Public Class SideBarWindowLogic
                                        End If
                                    End Sub
 
-            timer.Interval = New TimeSpan(0, 0, 0, 0, 20)
+            timer.Interval = New TimeSpan(0, 0, 0, 0, SideBarWindowViewModel.MOVING_INTERVAL)
             timer.IsEnabled = True
 
             Do While timer.IsEnabled

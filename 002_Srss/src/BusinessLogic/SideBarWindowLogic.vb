@@ -12,9 +12,7 @@ Imports Srss.Model.Entity
 Imports Srss.Model.EventArg
 Imports Srss.Util
 Imports Srss.ViewModel
-Imports CommonRes = PelveNex.My.Resources
 Imports Scr = Srss.My.Resources.AppResource
-Imports WpfUtil = PelveNex.Util.WpfUtil
 Imports PelveNex.View.Trigger
 Imports PelveNex.View.Trigger.Dialog
 
@@ -520,7 +518,7 @@ Namespace BusinessLogic
         '-----------------------------------------------------------------------------------------
         Public Sub OpenHelp(param As Object)
             Dim message = XmlMessageUtil.GetMessageAsAid(Scr.SidbarWindowLogicConnectJalvaza)
-            Dim result = RaiseShowDaialogEvent(New MessageYesNoDialog(DialogUtil.MessageKind.QUESTION, message))
+            Dim result = RaiseShowDaialogEvent(New MessageYesNoDialog(DialogUtil.MessageKind.Question, message))
             ' The help page opens only when the dialog returns True.
             If result Then
                 Process.Start(Scr.GeneralOnlineHelp)
@@ -568,11 +566,11 @@ Namespace BusinessLogic
                     ' height.
                     Select Case taskbarLoc
 
-                        Case ScreenUtil.TaskbarLocation.TOP
+                        Case ScreenUtil.TaskbarLocation.Top
                             _vm.Height = workArea.Height
                             _vm.Top = workPosition.Y
 
-                        Case ScreenUtil.TaskbarLocation.BOTTOM
+                        Case ScreenUtil.TaskbarLocation.Bottom
                             _vm.Height = workArea.Height
                             _vm.Top = 0
 
@@ -590,12 +588,12 @@ Namespace BusinessLogic
                         Case SideBarWindowViewModel.SideBarLocation.Right
                             _vm.Left = screenSize.Width
                             _vm.OpendLeft = screenSize.Width - _vm.Width
-                            _step = _step - 5
+                            _step = _step - SideBarWindowViewModel.MOVING_DISTANCE
 
                         Case SideBarWindowViewModel.SideBarLocation.Left
                             _vm.Left = -_vm.Width
                             _vm.OpendLeft = 0
-                            _step = _step + 5
+                            _step = _step + SideBarWindowViewModel.MOVING_DISTANCE
 
                     End Select
 
@@ -627,7 +625,7 @@ Namespace BusinessLogic
                     _vm.Visible = Visibility.Visible
 
 
-                    timer.Interval = New TimeSpan(0, 0, 0, 0, 20)
+                    timer.Interval = New TimeSpan(0, 0, 0, 0, SideBarWindowViewModel.MOVING_INTERVAL)
                     timer.IsEnabled = True
                     ' Polls every 100 ms while the 20 ms timer drives the movement. Awaiting keeps
                     ' the UI thread free, and completion is noticed up to 100 ms late.
@@ -679,10 +677,10 @@ Namespace BusinessLogic
                     Dim _step As Double = 0
                     Select Case _vm.Location
                         Case SideBarWindowViewModel.SideBarLocation.Right
-                            _step = _step + 5
+                            _step = _step + SideBarWindowViewModel.MOVING_DISTANCE
 
                         Case SideBarWindowViewModel.SideBarLocation.Left
-                            _step = _step - 5
+                            _step = _step - SideBarWindowViewModel.MOVING_DISTANCE
 
                     End Select
 
@@ -710,7 +708,7 @@ Namespace BusinessLogic
 
                         End Sub
 
-                    timer.Interval = New TimeSpan(0, 0, 0, 0, 20)
+                    timer.Interval = New TimeSpan(0, 0, 0, 0, SideBarWindowViewModel.MOVING_INTERVAL)
                     timer.IsEnabled = True
                     Do While timer.IsEnabled
                         Await Task.Delay(100)
