@@ -1,5 +1,4 @@
 Imports Hardcodet.Wpf.TaskbarNotification
-Imports Srss.View
 Imports Srss.ViewModel
 
 ''' <summary>

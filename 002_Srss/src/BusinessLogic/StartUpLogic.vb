@@ -70,8 +70,6 @@ Public Class StartUpLogic
 
         RaiseEvent TaskTrayIconPopup(Me, arg)
 
-        Exit Sub
-
     End Sub
 
     'サイドバーウィンドウが閉じられるときのイベントをキャッチして後処理を行います。

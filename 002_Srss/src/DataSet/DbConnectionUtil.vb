@@ -1,7 +1,6 @@
 Imports System.ComponentModel
 Imports System.Data.SQLite
 Imports System.Text
-Imports PelveNex.Extention
 Imports PelveNex.Util
 Imports Srss.Model.Entity
 

@@ -112,8 +112,7 @@ Public Class SrssSinglton
                                         Dim feed As SyndicationFeed = SyndicationFeed.Load(service.RSS_URL)
                                         Select Case feed.FeedType
                                             Case FeedType.Atom
-                                                Dim atomobj = feed.Feed
-                                                Dim _atom As AtomFeed = CType(atomobj, AtomFeed)
+                                                Dim _atom As AtomFeed = CType(feed.Feed, AtomFeed)
                                                 For Each _item As AtomFeedItem In _atom.Items
                                                     Dim itemStore As New Model.Entity.RssItemStoreModel With {.DESCRIPTION = _item.Description,
                                                                                                        .IMAGE_URL = _item.ImageUrl,
@@ -122,16 +121,14 @@ Public Class SrssSinglton
                                                                                                        .REMOVED = False,
                                                                                                        .RSS_ID = service.RSS_ID,
                                                                                                        .READED = False,
-                                                                                                       .TITLE = CType(_item.Title, String),
+                                                                                                       .TITLE = _item.Title,
                                                                                                        .UNIQUE_ITEM_ID = _item.Id,
                                                                                                        .URL = _item.Url
                                                                                                       }
                                                     itemStoreList.Add(itemStore)
                                                 Next
-                                                Exit Select
                                             Case FeedType.MediaRSS
-                                                Dim mediaObj = feed.Feed
-                                                Dim _media As MediaRSSFeed = CType(mediaObj, MediaRSSFeed)
+                                                Dim _media As MediaRSSFeed = CType(feed.Feed, MediaRSSFeed)
 
                                                 For Each _item As MediaRSSFeedItem In _media.Items
                                                     Dim itemStore As New Model.Entity.RssItemStoreModel With {.DESCRIPTION = _item.Description,
@@ -147,10 +144,8 @@ Public Class SrssSinglton
                                                                                                       }
                                                     itemStoreList.Add(itemStore)
                                                 Next
-                                                Exit Select
                                             Case FeedType.YouTube
-                                                Dim youTubeObj = feed.Feed
-                                                Dim _youTube As YoutubeFeed = CType(youTubeObj, YoutubeFeed)
+                                                Dim _youTube As YoutubeFeed = CType(feed.Feed, YoutubeFeed)
 
                                                 For Each _item As YoutubeFeedItem In _youTube.Items
                                                     Dim itemStore As New Model.Entity.RssItemStoreModel With {.DESCRIPTION = _item.Description,
@@ -166,10 +161,8 @@ Public Class SrssSinglton
                                                                                                       }
                                                     itemStoreList.Add(itemStore)
                                                 Next
-                                                Exit Select
                                             Case Else
-                                                Dim rssObj = feed.Feed
-                                                Dim _rss As RSSFeed = CType(rssObj, RSSFeed)
+                                                Dim _rss As RSSFeed = CType(feed.Feed, RSSFeed)
 
                                                 For Each _item As RSSFeedItem In _rss.Items
                                                     Dim itemStore As New Model.Entity.RssItemStoreModel With {.DESCRIPTION = _item.Description,
@@ -226,9 +219,9 @@ Public Class SrssSinglton
                             End Sub)
 
                 _timers.Add(rss_id, New TimerAndDelegate With {.Timer = timer, .Tick = tickEvent})
-                ' UPDATE_INTERVAL is in seconds and a TimeSpan tick is 100 ns. For example, 300
-                ' becomes 3,000,000,000 ticks, which is 5 minutes.
-                timer.Interval = New TimeSpan(CLng(service.UPDATE_INTERVAL * 10000000))
+                ' UPDATE_INTERVAL is in seconds. For example, 300 becomes 3,000,000,000 ticks, which
+                ' is 5 minutes.
+                timer.Interval = New TimeSpan(service.UPDATE_INTERVAL * TimeSpan.TicksPerSecond)
                 AddHandler timer.Tick, tickEvent
             End If
         Next

@@ -7,9 +7,7 @@ Public Class DateTimeUtil
     ' Throws FormatException unless target matches format exactly; a Nothing provider uses the
     ' current culture's date symbols.
     Dim targetDateTime As DateTime = DateTime.ParseExact(target, format, Nothing, System.Globalization.DateTimeStyles.None)
-    Dim finalDateTime As DateTime = TimeZoneInfo.ConvertTime(targetDateTime, TimeZoneInfo.Local)
-
-    Return finalDateTime
+    Return TimeZoneInfo.ConvertTime(targetDateTime, TimeZoneInfo.Local)
 
   End Function
 

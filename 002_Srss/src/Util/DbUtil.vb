@@ -500,9 +500,7 @@ Public Class DbUtil
     ''' </summary>
     ''' <param name="models">挿入するオブジェクトの一覧</param>
     Public Shared Sub SaveRssItemStock(ByVal models As List(Of IRssItemStock))
-        Dim ret As List(Of IRssItemStock) = New List(Of IRssItemStock)
         Using db = New DbConnectionUtil
-            Dim Current As DateTime = Now
             For Each stock As IRssItemStock In models
                 db.InsertRSS_ITEM_STOCK(stock.RSS_ID, stock.ITEM_ID)
             Next

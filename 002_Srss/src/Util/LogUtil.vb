@@ -75,10 +75,6 @@ Public Class LogUtil
                      Dim logFileFullPath As String = Path.Combine(logFolder, logfileName)
                      Using fs As FileStream = New FileStream(logFileFullPath, FileMode.CreateNew, FileAccess.ReadWrite, FileShare.ReadWrite)
                        Using sw As StreamWriter = New StreamWriter(fs, New UTF8Encoding())
-                         If obj IsNot Nothing Then
-                           obj.ToString()
-                         End If
-
                          sw.WriteLine(obj.ToString())
                        End Using
                      End Using
