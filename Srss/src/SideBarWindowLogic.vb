@@ -268,7 +268,7 @@ Public Class SideBarWindowLogic
         DbUtil.UpdateRssStoreRemoved(removedList)
 
         For idx = removedList.Count - 1 To 0 Step -1
-            Dim item As IRssItemStore = CType(removedList(idx), IRssItemStore)
+            Dim item As IRssItemStore = removedList(idx)
 
             If _vm.RssSources.Contains(item) Then
                 _vm.RssSources.Remove(item)

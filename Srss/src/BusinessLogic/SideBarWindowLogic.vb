@@ -348,7 +348,7 @@ Namespace BusinessLogic
             ' before additions, so an item both removed and added stays selected.
             Dim e As SelectionChangedEventArgs = CType(param, SelectionChangedEventArgs)
             For i = e.RemovedItems.Count - 1 To 0 Step -1
-                Dim item = (CType(e.RemovedItems(i), IRssItemStore))
+                Dim item = CType(e.RemovedItems(i), IRssItemStore)
                 If _vm.ListViewSelectItems.Contains(item) Then
                     _vm.ListViewSelectItems.Remove(item)
                 End If

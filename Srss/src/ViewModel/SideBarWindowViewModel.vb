@@ -384,15 +384,15 @@ Namespace ViewModel
             ' holds at least one item. That list is a plain List, so changing its contents raises
             ' no notification of its own.
             RssItemBrowses = New GenericCommand(Sub() Return, Function(param)
-                                                                  Return If(ListViewSelectItems.Count > 0, True, False)
+                                                                  Return ListViewSelectItems.Count > 0
                                                               End Function, Me)
 
             RssItemRemoved = New GenericCommand(Sub() Return, Function(param)
-                                                                  Return If(ListViewSelectItems.Count > 0, True, False)
+                                                                  Return ListViewSelectItems.Count > 0
                                                               End Function, Me)
 
             RssItemReaded = New GenericCommand(Sub() Return, Function(param)
-                                                                 Return If(ListViewSelectItems.Count > 0, True, False)
+                                                                 Return ListViewSelectItems.Count > 0
                                                              End Function, Me)
 
         End Sub
